@@ -95,6 +95,8 @@ Public Class ShadeForm
         windowLong = (windowLong Or &H80)
         SetWindowLong(formHandle, -20, windowLong)
         Me.Icon = Nothing
+        ' Mono frames a borderless form that shows no icon, which leaves no room at 2 pixels.
+        Me.ShowIcon = True
         ' Pins the panel to the top-right corner of the first screen in AllScreens.
         myScreen = Screen.AllScreens(0)
         Me.Top = myScreen.Bounds.Top
@@ -136,13 +138,12 @@ Public Class ShadeForm
 
     Protected Sub timerFadeAdvancement_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timerFadeAdvancement.Tick
 
-        Me.Height = Me.Height - intSpeed
+        ' Retracting stops at 2 pixels, whatever the step.
+        Me.Height = Math.Max(Me.Height - intSpeed, 2)
 
 
         RaiseEvent Resized(Me)
 
-        ' Retracting stops only at exactly 2 pixels, so the height minus 2 must divide evenly by
-        ' the step.
         If Me.Height = 2 Then
             timerFadeAdvancement.Enabled = False
             Me.Opacity = 0

@@ -27,7 +27,24 @@ Public Class TabForm
 
     Public Sub New()
         InitializeComponent()
+        ' Placed under the right part of the shade before it is shown, so that a Left the
+        ' program sets afterwards holds.
+        Me.StartPosition = FormStartPosition.Manual
+        Me.Left = Screen.AllScreens(0).Bounds.Right - 2 * Me.Width
         AddHandler Me.Load, AddressOf frmTab_Load
+    End Sub
+
+    ''' <summary>
+    ''' Registers the tab once (Start calls this again for the notes tab), makes it a tool
+    ''' window and shows its shade, which starts rolled up and hidden until the tab is clicked.
+    ''' </summary>
+    Public Sub frmTab_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Not collTabs.Contains(Me.Text) Then collTabs.Add(Me, Me.Text)
+        Dim formHandle As Integer = Me.Handle.ToInt32()
+        SetWindowLong(formHandle, -20, GetWindowLong(formHandle, -20) Or &H80)
+        Me.Top = 0
+        frmShade.Show()
+        frmShade.Retract()
     End Sub
 
     Public Property objShadeForm() As ShadeForm
@@ -173,8 +190,6 @@ Public Class TabForm
         graphShape.DrawLine(Pens.Black, 20, 17, 70, 17)
         graphShape.DrawLine(Pens.Black, 1, 0, 21, 18)
         graphShape.DrawLine(Pens.Black, 69, 18, 89, 0)
-
-        graphShape.Dispose()
 
         ' Loaded is raised on every paint until its handler sets boolLoaded.
         If Not boolLoaded Then
