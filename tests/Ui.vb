@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Threading
+Imports Xunit
 
 ''' <summary>
 ''' Runs the forms on the test's own thread, pumping their messages as Application.Run would,
@@ -35,4 +36,46 @@ Module Ui
     Public Function FindControl(ByVal form As Form, ByVal name As String) As Control
         Return form.Controls.Find(name, True)(0)
     End Function
+
+    ''' <summary>A contacts tab shown as Start shows it, once its panel has loaded and rolled up.</summary>
+    Public Function ShowContactsTab() As DesktopContactsBaseForms.TabForm
+        Dim tab = CreateTab("Desktop Contacts.dll", "Desktop_Contacts.frmTabContacts")
+        tab.Show()
+        Assert.True(WaitFor(Function() tab.objShadeForm.Visible AndAlso tab.objShadeForm.Height = 2))
+        Return tab
+    End Function
+
+    Public Function Grid(ByVal tab As DesktopContactsBaseForms.TabForm) As DataGridView
+        Return CType(FindControl(tab.objShadeForm, "dgContacts"), DataGridView)
+    End Function
+
+    Public Function Contacts(ByVal tab As DesktopContactsBaseForms.TabForm) As DataTable
+        Return CType(Grid(tab).DataSource, DataView).Table
+    End Function
+
+    Public ReadOnly Property ContactsFile() As String
+        Get
+            Return Path.Combine(DataFolder, "contacts.xml")
+        End Get
+    End Property
+
+    ''' <summary>Writes the contacts file as the program does, with these rows.</summary>
+    Public Sub WriteContacts(ByVal ParamArray rows As String()())
+        Dim table As New DataTable("CONTACTS")
+        For Each name In {"FirstName", "LastName", "PhoneNumber", "EmailAddress"}
+            table.Columns.Add(name)
+        Next
+        For Each row In rows
+            table.Rows.Add(row)
+        Next
+        Dim data As New DataSet("NewDataSet")
+        data.Tables.Add(table)
+        table.WriteXml(ContactsFile, XmlWriteMode.WriteSchema)
+    End Sub
+
+    ''' <summary>Ends a tab and its panel without the write that a close makes.</summary>
+    Public Sub Discard(ByVal tab As DesktopContactsBaseForms.TabForm)
+        tab.objShadeForm.Dispose()
+        tab.Dispose()
+    End Sub
 End Module

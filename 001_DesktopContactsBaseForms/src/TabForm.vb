@@ -96,6 +96,8 @@ Public Class TabForm
         Me.BackColor = Color.DimGray
         frmShade.Opacity = 1 'opacament total.
         frmShade.BringToFront()
+        ' Under Mono, BringToFront leaves the focus where it was; Windows moves it to the shade.
+        frmShade.Focus()
         frmShade.Expand()
     End Sub
 
