@@ -32,4 +32,13 @@ Public Class DataGridViewEditableLinkCell
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         DataGridView.EditingControl.Text = CStr(initialFormattedValue)
     End Sub
+
+    ''' <summary>
+    ''' Hides the text box when the grid leaves it in place after the edit, as Mono's does.
+    ''' </summary>
+    Public Overrides Sub DetachEditingControl()
+        MyBase.DetachEditingControl()
+        Dim editor As Control = DataGridView.EditingControl
+        If editor IsNot Nothing AndAlso editor.Parent Is DataGridView Then editor.Hide()
+    End Sub
 End Class

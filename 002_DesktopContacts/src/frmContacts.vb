@@ -27,7 +27,8 @@ Public Class frmContacts
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Clearing the flag keeps a pending tick from writing again after this final write.
         boolSave = False
-        dtContacts.WriteXml(strPath)
+        ' The schema is written too, so that an empty list loads again.
+        dtContacts.WriteXml(strPath, XmlWriteMode.WriteSchema)
         MyBase.Form1_FormClosing(sender, e)
     End Sub
 
@@ -67,7 +68,7 @@ Public Class frmContacts
         ' Edits only set boolSave, so repeated changes are written at most once per tick of
         ' Timer1.
         If boolSave = True And boolLoaded = True Then
-            dtContacts.WriteXml(strPath)
+            dtContacts.WriteXml(strPath, XmlWriteMode.WriteSchema)
             boolSave = False
         End If
     End Sub
