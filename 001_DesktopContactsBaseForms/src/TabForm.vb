@@ -39,7 +39,10 @@ Public Class TabForm
     ''' window and shows its shade, which starts rolled up and hidden until the tab is clicked.
     ''' </summary>
     Public Sub frmTab_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not collTabs.Contains(Me.Text) Then collTabs.Add(Me, Me.Text)
+        ' Each tab loads on its own thread.
+        SyncLock collTabs
+            If Not collTabs.Contains(Me.Text) Then collTabs.Add(Me, Me.Text)
+        End SyncLock
         Dim formHandle As Integer = Me.Handle.ToInt32()
         SetWindowLong(formHandle, -20, GetWindowLong(formHandle, -20) Or &H80)
         Me.Top = 0

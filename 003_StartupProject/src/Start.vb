@@ -16,6 +16,11 @@ Class Start
          Dim myThread1 As System.Threading.Thread
          myThread1 = New System.Threading.Thread(AddressOf ShowTabContacts)
          myThread1.Start()
+         ' The notes tab is placed from the contacts tab, so that tab is built first; building
+         ' both at once on two threads can also crash the drawing library under Mono.
+         Do While tabContacts Is Nothing And myThread1.IsAlive
+            System.Threading.Thread.Sleep(10)
+         Loop
       End If
 
       If System.Configuration.ConfigurationManager.AppSettings.Item("ShowNotes") = "True" Then
