@@ -3,10 +3,7 @@ Imports Xunit
 
 Public Class NotesTests
     Private Shared Function ShowNotesTab() As DesktopContactsBaseForms.TabForm
-        Dim tab = CreateTab("Desktop Notes.dll", "Desktop_Notes.frmTabNotes")
-        tab.Show()
-        Assert.True(WaitFor(Function() tab.objShadeForm.Visible AndAlso tab.objShadeForm.Height = 2))
-        Return tab
+        Return ShowTab("Desktop Notes.dll", "Desktop_Notes.frmTabNotes")
     End Function
 
     <Fact>

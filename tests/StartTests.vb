@@ -3,14 +3,14 @@ Imports Xunit
 Public Class StartTests
     <Fact>
     Public Sub ContactsTabCreatedAsStartDoesShowsItsRolledUpPanel()
-        Dim tab = CreateTab("Desktop Contacts.dll", "Desktop_Contacts.frmTabContacts")
-        tab.Show()
+        Dim tab = ShowContactsTab()
         Dim shade = tab.objShadeForm
-        Assert.True(WaitFor(Function() shade.Visible AndAlso shade.Opacity = 0 AndAlso shade.Height = 2))
+        Assert.Equal(0.0, shade.Opacity)
         Assert.Equal("Contacts", tab.Text)
         Assert.Equal("frmContacts", shade.GetType().Name)
         Assert.Equal(0, tab.Top)
         Assert.Equal(Screen.AllScreens(0).Bounds.Right, shade.Right)
+        Discard(tab)
     End Sub
 
     <Fact>
@@ -20,5 +20,6 @@ Public Class StartTests
         For Each name In {"btnGeneral", "btnDisplay", "btnNetwork"}
             Assert.NotNull(FindControl(panel, name).BackgroundImage)
         Next
+        panel.Dispose()
     End Sub
 End Class

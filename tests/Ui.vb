@@ -37,12 +37,16 @@ Module Ui
         Return form.Controls.Find(name, True)(0)
     End Function
 
-    ''' <summary>A contacts tab shown as Start shows it, once its panel has loaded and rolled up.</summary>
-    Public Function ShowContactsTab() As DesktopContactsBaseForms.TabForm
-        Dim tab = CreateTab("Desktop Contacts.dll", "Desktop_Contacts.frmTabContacts")
+    ''' <summary>A tab shown as Start shows it, once its panel has loaded and rolled up.</summary>
+    Public Function ShowTab(ByVal fileName As String, ByVal typeName As String) As DesktopContactsBaseForms.TabForm
+        Dim tab = CreateTab(fileName, typeName)
         tab.Show()
         Assert.True(WaitFor(Function() tab.objShadeForm.Visible AndAlso tab.objShadeForm.Height = 2))
         Return tab
+    End Function
+
+    Public Function ShowContactsTab() As DesktopContactsBaseForms.TabForm
+        Return ShowTab("Desktop Contacts.dll", "Desktop_Contacts.frmTabContacts")
     End Function
 
     Public Function Grid(ByVal tab As DesktopContactsBaseForms.TabForm) As DataGridView
