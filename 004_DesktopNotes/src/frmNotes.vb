@@ -15,6 +15,8 @@ Public Class frmNotes
     Private Sub frmNotes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If IO.File.Exists(strPath) Then
             rtbNotes.LoadFile(strPath)
+            ' Loading raises TextChanged; what was just read needs no writing back.
+            boolSave = False
         End If
         ' The panel rolls down to its designed height.
         NewHeight = Me.Height
