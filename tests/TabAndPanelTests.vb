@@ -8,7 +8,7 @@ Public Class TabAndPanelTests
 
     <Fact>
     Public Sub PanelRollsDownAndUpThroughItsTab()
-        ' Three rows give a full height of 140, which the step of 4 does not divide down to 2.
+        ' Three rows give a full height of 140, which steps of 4 from 2 reach as 138.
         WriteContacts({"Ann", "Adams", "1", "a@x"}, {"Bob", "Brown", "2", "b@x"}, {"Cy", "Cole", "3", "c@x"})
         Dim tab = ShowContactsTab()
         Dim shade = tab.objShadeForm

@@ -195,6 +195,9 @@ Public Class TabForm
         graphShape.DrawLine(Pens.Black, 20, 17, 70, 17)
         graphShape.DrawLine(Pens.Black, 1, 0, 21, 18)
         graphShape.DrawLine(Pens.Black, 69, 18, 89, 0)
+        gpthShape.Dispose()
+        gpthShape2.Dispose()
+        graphPen.Dispose()
 
         ' Loaded is raised on every paint until its handler sets boolLoaded.
         If Not boolLoaded Then
