@@ -16,9 +16,10 @@ Class Start
          Dim myThread1 As System.Threading.Thread
          myThread1 = New System.Threading.Thread(AddressOf ShowTabContacts)
          myThread1.Start()
-         ' The notes tab is placed from the contacts tab, so that tab is built first; building
-         ' both at once on two threads can also crash the drawing library under Mono.
-         Do While tabContacts Is Nothing And myThread1.IsAlive
+         ' The notes tab is placed from the contacts tab and sends it work through its window,
+         ' so that window is made first; building both at once on two threads can also crash
+         ' the drawing library under Mono.
+         Do While Not (tabContacts IsNot Nothing AndAlso tabContacts.IsHandleCreated) And myThread1.IsAlive
             System.Threading.Thread.Sleep(10)
          Loop
       End If
@@ -81,8 +82,9 @@ Class Start
 
    Private Sub tabNotes_Load(ByVal sender As Object, ByVal e As System.EventArgs)
       If Not tabContacts Is Nothing Then
-         tabContacts.MakeTopMost()
-         tabContacts.GoDarker()
+         ' The contacts tab is changed on its own thread.
+         tabContacts.BeginInvoke(New MethodInvoker(Sub() tabContacts.MakeTopMost()))
+         tabContacts.BeginInvoke(New MethodInvoker(Sub() tabContacts.GoDarker()))
          tabNotes.GoLighter()
          tabNotes.frmTab_Load(sender, e)
       End If
