@@ -19,7 +19,7 @@ Class Start
          ' The notes tab is placed from the contacts tab and sends it work through its window,
          ' so that window is made first; building both at once on two threads can also crash
          ' the drawing library under Mono.
-         Do While Not (tabContacts IsNot Nothing AndAlso tabContacts.IsHandleCreated) And myThread1.IsAlive
+         Do While (tabContacts Is Nothing OrElse Not tabContacts.IsHandleCreated) And myThread1.IsAlive
             System.Threading.Thread.Sleep(10)
          Loop
       End If
