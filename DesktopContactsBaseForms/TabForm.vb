@@ -152,42 +152,41 @@ Public Class TabForm
         MyBase.OnPaint(e)
 
         'tecnica usada: AntiAliasing
-        Dim arrlstp(3) As PointF
-        Dim arrbytt(3) As Byte
+        Dim arrPoints(3) As PointF
+        Dim arrTypes(3) As Byte
 
-        arrlstp(0) = New PointF(1, 0)
-        arrlstp(1) = New PointF(1, 18)
-        arrlstp(2) = New PointF(21, 18)
-        arrlstp(3) = New PointF(1, 0)
+        arrPoints(0) = New PointF(1, 0)
+        arrPoints(1) = New PointF(1, 18)
+        arrPoints(2) = New PointF(21, 18)
+        arrPoints(3) = New PointF(1, 0)
 
         ' Point type 0 starts a figure and 1 adds a straight line, so each path is one closed
         ' triangle.
-        arrbytt(0) = 0 'start line
-        arrbytt(1) = 1 'next point
-        arrbytt(2) = 1 'next point
-        arrbytt(3) = 1
+        arrTypes(0) = 0 'start line
+        arrTypes(1) = 1 'next point
+        arrTypes(2) = 1 'next point
+        arrTypes(3) = 1
 
-        Dim arrlstp2(3) As PointF
-        Dim arrbytt2(3) As Byte
+        Dim arrPoints2(3) As PointF
+        Dim arrTypes2(3) As Byte
 
-        arrlstp2(0) = New PointF(89, 0) 'start line
-        arrlstp2(1) = New PointF(70, 18) 'next point
-        arrlstp2(2) = New PointF(90, 18) 'next point
-        arrlstp2(3) = New PointF(89, 0)
+        arrPoints2(0) = New PointF(89, 0) 'start line
+        arrPoints2(1) = New PointF(70, 18) 'next point
+        arrPoints2(2) = New PointF(90, 18) 'next point
+        arrPoints2(3) = New PointF(89, 0)
 
-        arrbytt2(0) = 0
-        arrbytt2(1) = 1
-        arrbytt2(2) = 1
-        arrbytt2(3) = 1
+        arrTypes2(0) = 0
+        arrTypes2(1) = 1
+        arrTypes2(2) = 1
+        arrTypes2(3) = 1
 
         Dim graphShape As Graphics = e.Graphics()
 
         ' Black triangles at the left and right ends cut the 90-pixel-wide rectangle into the
         ' angled tab shape.
-        Dim gpthShape As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath(arrlstp, arrbytt)
-        Dim gpthShape2 As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath(arrlstp2, arrbytt2)
+        Dim gpthShape As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath(arrPoints, arrTypes)
+        Dim gpthShape2 As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath(arrPoints2, arrTypes2)
 
-        Dim graphPen As New Pen(Color.Black, 1.0)
         graphShape.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         graphShape.FillPath(Brushes.Black, gpthShape)
         graphShape.FillPath(Brushes.Black, gpthShape2)
@@ -197,7 +196,6 @@ Public Class TabForm
         graphShape.DrawLine(Pens.Black, 69, 18, 89, 0)
         gpthShape.Dispose()
         gpthShape2.Dispose()
-        graphPen.Dispose()
 
         ' Loaded is raised on every paint until its handler sets boolLoaded.
         If Not boolLoaded Then
