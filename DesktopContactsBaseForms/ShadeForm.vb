@@ -91,9 +91,7 @@ Public Class ShadeForm
         Dim formHandle As Integer = Me.Handle.ToInt32()
         ' Index -20 is the extended window style; OR-ing in &H80 makes this a tool window, which
         ' keeps it out of the task switcher.
-        Dim windowLong As Integer = GetWindowLong(formHandle, -20)
-        windowLong = (windowLong Or &H80)
-        SetWindowLong(formHandle, -20, windowLong)
+        SetWindowLong(formHandle, -20, GetWindowLong(formHandle, -20) Or &H80)
         Me.Icon = Nothing
         ' Mono frames a borderless form that shows no icon, which leaves no room at 2 pixels.
         Me.ShowIcon = True
@@ -151,9 +149,7 @@ Public Class ShadeForm
         End If
         ' The tool-window style is set again on every retract step.
         Dim formHandle As Integer = Me.Handle.ToInt32()
-        Dim windowLong As Integer = GetWindowLong(formHandle, -20)
-        windowLong = (windowLong Or &H80)
-        SetWindowLong(formHandle, -20, windowLong)
+        SetWindowLong(formHandle, -20, GetWindowLong(formHandle, -20) Or &H80)
 
     End Sub
 
@@ -170,7 +166,6 @@ Public Class ShadeForm
     Protected Sub timerExpand_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timerExpand.Tick
         Me.Opacity = 1
         Me.TopMost = True
-        Dim formHandle As Integer = Me.Handle.ToInt32()
         ' Grows while under half a step short of the target. With speed 4 and a target of 362, 358
         ' grows to 362 and then stops.
         If Me.Height + (intSpeed / 2) < intHeight Then
