@@ -24,7 +24,7 @@ Public Class frmContacts
     End Property
 
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmContacts_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Clearing the flag keeps a pending tick from writing again after this final write.
         boolSave = False
         ' The schema is written too, so that an empty list loads again.
@@ -33,7 +33,7 @@ Public Class frmContacts
     End Sub
 
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmContacts_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         dgContacts.Width = Me.Width
         NewHeight = 44
 
